@@ -65,10 +65,11 @@ Public Class frmNew
             End With
         End Using
 
-        ' glbFile must take the name before glbNewFile is cleared.
+        ' glbFile must take the name before glbNewFile is cleared, and clearing TextBox1 sets
+        ' glbNewFile again, so it comes first.
         glbFile = glbNewFile
-        glbNewFile = ""
         TextBox1.Text = ""
+        glbNewFile = ""
         DialogResult = System.Windows.Forms.DialogResult.OK
         Close()
     End Sub
