@@ -3,7 +3,8 @@ Module Module1
     Public Bricks As New List(Of PictureBox)
 
     Public FileData(233) As Byte
-    Public CompData(233) As Byte
+    ' Each lone value above &H6F takes two bytes, so 234 cells pack to at most 468 bytes.
+    Public CompData(467) As Byte
 
     Public glbVer, glbFile, glbNewFile, glbClear As String
     Public glbNr As Byte
@@ -27,8 +28,8 @@ Module Module1
     ''' Packs the 234 bytes of FileData into CompData and returns the packed length. A run of three
     ''' or more becomes &amp;H80 plus its length, then the byte.
     ''' </summary>
-    Public Function compress() As Byte
-        Dim z, cur, temp As Byte
+    Public Function compress() As Integer
+        Dim z As Integer, cur, temp As Byte
         Dim nr As Integer
         Dim idxSource, idxTemp As Integer
 
@@ -45,7 +46,8 @@ Module Module1
             cur = FileData(idxSource)
             idxSource = idxSource + 1
 
-            ' Runs stop at 117, so the count byte &H80+117=&HF5 still fits in a byte.
+            ' Runs stop at 117, so the count byte &H80+117=&HF5 still fits in a byte. A pair above
+            ' &H6F is written as a run of two, so neither value is read as a count byte.
             If (cur <> temp) Or (nr = 117) Then
 
                 'save
@@ -61,7 +63,7 @@ Module Module1
                         idxTemp = idxTemp + 1
                     End If
                     nr = 0
-                ElseIf nr = 2 Then
+                ElseIf nr = 2 And temp <= &H6F Then
                     CompData(idxTemp) = temp
                     idxTemp = idxTemp + 1
                     CompData(idxTemp) = temp

@@ -267,8 +267,8 @@ Public Class frmMain
 
     Private Sub Sfile()
         Dim MyData As Char
-        Dim count As Byte
-        Dim [Cbyte], Dbyte, Ibyte As Byte
+        Dim count, [Cbyte] As Integer
+        Dim Dbyte, Ibyte As Byte
         Dim Sign As String
         Dim Name As String
         Dim NewName As String
@@ -280,7 +280,7 @@ Public Class frmMain
         NewName = Name.Substring(0, Dbyte - 4)
         [Cbyte] = compress()
 
-        Using writer As BinaryWriter = New BinaryWriter(File.Open(Name, FileMode.Create))
+        Using writer As BinaryWriter = New BinaryWriter(File.Open(glbFile, FileMode.Create))
 
             Dbyte = Len(NewName)
 
@@ -468,10 +468,8 @@ Public Class frmMain
 
         ' Call the New-File-Dialog-Box
 
-        frmNew.ShowDialog(Me)
-
-        ' The editor is unlocked only when glbFile is non-empty after the dialog returns.
-        If glbFile <> "" Then
+        ' The editor is unlocked only when the dialog was left with OK; Cancel changes nothing.
+        If frmNew.ShowDialog(Me) = DialogResult.OK Then
             Me.Text = glbVer & " - " & glbFile
             btSave.Enabled = True
             btGrid.Enabled = True
