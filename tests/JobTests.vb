@@ -106,10 +106,15 @@ Public Class JobTests
     <InlineData(64, 16, "2 Hit's")>
     <InlineData(79, 31, "2 Hit's")>
     <InlineData(80, 32, "3 Hit's")>
+    <InlineData(95, 47, "3 Hit's")>
     <InlineData(96, 48, "No Kill")>
+    <InlineData(111, 63, "No Kill")>
     <InlineData(112, 64, "B")>
+    <InlineData(127, 79, "B")>
     <InlineData(128, 80, "O")>
+    <InlineData(143, 95, "O")>
     <InlineData(144, 96, "N")>
+    <InlineData(159, 111, "N")>
     <InlineData(160, 112, "U")>
     <InlineData(175, 127, "U")>
     <InlineData(176, 128, "S")>
