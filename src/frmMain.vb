@@ -108,6 +108,8 @@ Public Class frmMain
 
         ' Draw the Brick-Miniature
 
+        ' While the button is held, moves past the map's edge still come here; they show nothing.
+        If e.X < 0 Or e.Y < 0 Or e.X >= PictureBox1.Width Or e.Y >= PictureBox1.Height Then Exit Sub
         Box = ((e.Y \ 16) * 13) + (e.X \ 32)
         Dbyte = FileData(Box)
 

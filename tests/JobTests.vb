@@ -129,6 +129,14 @@ Public Class JobTests
     End Sub
 
     <Fact>
+    Public Sub MouseDraggedPastMapPreviewsNothing()
+        WithMain(Sub(Main)
+                     Raise(Main.PictureBox1, "OnMouseMove", Mouse(0, 288))
+                     Assert.Equal("", Main.Label11.Text)
+                 End Sub)
+    End Sub
+
+    <Fact>
     Public Sub SaveWritesIntoOpenedFile()
         WithMain(Sub(Main)
                      Dim Name = Path.Combine(Folder(), "SAVE.txt")
