@@ -11,7 +11,7 @@ Public Class frmNew
         Dim z As Char
         Dim f, t As String
 
-        ' glbNewFile is set only in TextChanged, so it stays empty until something is typed.
+        ' glbNewFile is set only in TextChanged, so it stays empty while no name is typed.
         If glbNewFile = "" Then
             TextBox1.Focus()
             Exit Sub
@@ -36,8 +36,8 @@ Public Class frmNew
         ' Drops the four characters of ".txt" that TextChanged appended.
         t = f.Substring(0, nr - 4)
 
-        ' Opens by bare file name, which resolves against the current directory.
-        Using bee As BinaryWriter = New BinaryWriter(File.Open(f, FileMode.Create))
+        ' Writes the file checked above; a name with no folder goes to the current directory.
+        Using bee As BinaryWriter = New BinaryWriter(File.Open(glbNewFile, FileMode.Create))
             ' Title line: the name, three spaces, glbB, glbY, glbT, glbE, a space, glbClear, then
             ' CR LF. The glb values are Bytes, so each is written as one byte.
             With bee
@@ -65,8 +65,7 @@ Public Class frmNew
             End With
         End Using
 
-        ' glbFile must take the name before glbNewFile is cleared, and clearing TextBox1 sets
-        ' glbNewFile again, so it comes first.
+        ' glbFile must take the name before clearing TextBox1 empties glbNewFile.
         glbFile = glbNewFile
         TextBox1.Text = ""
         glbNewFile = ""
@@ -80,6 +79,6 @@ Public Class frmNew
     End Sub
 
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
-        glbNewFile = TextBox1.Text & ".txt"
+        If TextBox1.Text = "" Then glbNewFile = "" Else glbNewFile = TextBox1.Text & ".txt"
     End Sub
 End Class

@@ -34,6 +34,9 @@ Public Class JobTests
                      Folder()
                      FileData(7) = &H40
                      Answer(Sub(Dialog)
+                                ' A name typed and erased again is empty too.
+                                CType(Dialog, frmNew).TextBox1.Text = "X"
+                                CType(Dialog, frmNew).TextBox1.Text = ""
                                 Press(Dialog, "OK")
                                 Assert.True(Dialog.Visible)
                                 CType(Dialog, frmNew).TextBox1.Text = "LEVEL"
