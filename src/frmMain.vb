@@ -376,68 +376,83 @@ Public Class frmMain
 
             ' Open the file to read from
 
-            Using reader As BinaryReader = New BinaryReader(File.Open(glbFile, FileMode.Open))
+            Using reader As BinaryReader = New BinaryReader(File.Open(glbFile, FileMode.Open, FileAccess.Read))
                 Counter = 0
 
-                Do
-                    Ibyte = reader.ReadByte
+                Try
+                    Do
+                        Ibyte = reader.ReadByte
 
-                    ' Each stored value is a "$" (code 36) followed by two hex characters. Any
-                    ' other byte, such as the name, "byte", commas, spaces or CR/LF, is skipped.
-                    If Ibyte = 36 Then
-                        Dbyte = reader.ReadByte
-                        Nbyte = reader.ReadByte
-                        Ibyte = getByte(Dbyte, Nbyte)
+                        ' Each stored value is a "$" (code 36) followed by two hex characters. Any
+                        ' other byte, such as the name, "byte", commas, spaces or CR/LF, is skipped.
+                        If Ibyte = 36 Then
+                            Dbyte = reader.ReadByte
+                            Nbyte = reader.ReadByte
+                            Ibyte = getByte(Dbyte, Nbyte)
 
-                        ' Is Byte = 0 then read until 36 ($-Sign) and write in the FileData
+                            ' Is Byte = 0 then read until 36 ($-Sign) and write in the FileData
 
 
-                        If Ibyte = 0 Then
-                            Do
-                                Ibyte = reader.ReadByte
-                                If Ibyte = 36 Then
-                                    Dbyte = reader.ReadByte
-                                    Nbyte = reader.ReadByte
-                                    Ibyte = getByte(Dbyte, Nbyte)
-                                    FileData(Counter) = Ibyte
-                                    Counter = Counter + 1
-                                    Exit Do
-                                End If
-                            Loop
-
-                            ' If Byte < 128 Copy Byte
-
-                        ElseIf Ibyte < 128 Then
-                            FileData(Counter) = Ibyte
-                            Counter = Counter + 1
-
-                            ' If Byte > 128 then Multiply
-
-                        ElseIf Ibyte > 128 Then
-                            MaxVal = Ibyte - 128
-                            Do
-                                Ibyte = reader.ReadByte
-                                If Ibyte = 36 Then
-                                    Dbyte = reader.ReadByte
-                                    Nbyte = reader.ReadByte
-                                    Ibyte = getByte(Dbyte, Nbyte)
-                                    For Multy = 1 To MaxVal
+                            If Ibyte = 0 Then
+                                Do
+                                    Ibyte = reader.ReadByte
+                                    If Ibyte = 36 Then
+                                        Dbyte = reader.ReadByte
+                                        Nbyte = reader.ReadByte
+                                        Ibyte = getByte(Dbyte, Nbyte)
                                         FileData(Counter) = Ibyte
                                         Counter = Counter + 1
-                                    Next Multy
-                                    Exit Do
-                                End If
-                            Loop
+                                        Exit Do
+                                    End If
+                                Loop
+
+                                ' If Byte < 128 Copy Byte
+
+                            ElseIf Ibyte < 128 Then
+                                FileData(Counter) = Ibyte
+                                Counter = Counter + 1
+
+                                ' If Byte > 128 then Multiply
+
+                            ElseIf Ibyte > 128 Then
+                                MaxVal = Ibyte - 128
+                                Do
+                                    Ibyte = reader.ReadByte
+                                    If Ibyte = 36 Then
+                                        Dbyte = reader.ReadByte
+                                        Nbyte = reader.ReadByte
+                                        Ibyte = getByte(Dbyte, Nbyte)
+                                        For Multy = 1 To MaxVal
+                                            ' A run that steps past the last cell is cut there.
+                                            If Counter = 234 Then Exit For
+                                            FileData(Counter) = Ibyte
+                                            Counter = Counter + 1
+                                        Next Multy
+                                        Exit Do
+                                    End If
+                                Loop
+                            End If
                         End If
-                    End If
 
-                    ' Exit due to Filesize (13 * 18 = 234 BYTE)
+                        ' Exit due to Filesize (13 * 18 = 234 BYTE)
 
-                    If Counter = 234 Then
-                        Exit Do
-                    End If
+                        If Counter = 234 Then
+                            Exit Do
+                        End If
 
-                Loop
+                    Loop
+                Catch ex As EndOfStreamException
+                    ' The file ends before its 234 cells: nothing is loaded, and the editor is locked
+                    ' until a level is opened or created.
+                    Me.Text = glbVer
+                    btSave.Enabled = False
+                    btGrid.Enabled = False
+                    PictureBox1.Enabled = False
+                    PictureBox1.Visible = False
+                    glbSaveLevel = 0
+                    ToolStripStatusLabel1.Text = "File " & Path.GetFileName(glbFile) & " is too short!"
+                    Exit Sub
+                End Try
 
             End Using
 

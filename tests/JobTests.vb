@@ -80,6 +80,15 @@ Public Class JobTests
                      Assert.Equal("IMPACTMAP 1.0 - LVL.txt", Main.Text)
                      Assert.Equal("File LVL.txt is load!", Main.ToolStripStatusLabel1.Text)
                      Assert.True(Main.PictureBox1.Visible And Main.btSave.Enabled)
+
+                     ' A run past the last cell is cut there; a file that ends before 234 cells loads nothing.
+                     File.WriteAllText(Name, "LVL   byte $F5, $2E, $F4, $2E, $85, $31")
+                     OpenLevel(Main, Name)
+                     Assert.Equal(&H31, FileData(233))
+                     File.WriteAllText(Name, "LVL   byte $31, $32")
+                     OpenLevel(Main, Name)
+                     Assert.Equal("File LVL.txt is too short!", Main.ToolStripStatusLabel1.Text)
+                     Assert.False(Main.PictureBox1.Visible Or Main.btSave.Enabled)
                  End Sub)
     End Sub
 
