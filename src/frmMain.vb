@@ -316,8 +316,8 @@ Public Class frmMain
 
                 Dbyte = Dbyte + 1
                 ' A continuation line starts with eight spaces and "byte ". No comma follows the
-                ' last value on a line.
-                If Dbyte = 25 Then
+                ' last value on a line, and no new line follows the last value of all.
+                If Dbyte = 25 And count <> [Cbyte] - 1 Then
                     writer.Write(glbCR)
                     writer.Write(glbLF)
                     writer.Write(glbSpace)
