@@ -41,7 +41,8 @@ Public Class frmMain
         ' Initialize Global-Variables
 
         glbNr = &H30
-        ' glbSaveLevel 1 marks unsaved edits. A mouse click sets it and saving clears it.
+        ' glbSaveLevel 1 marks unsaved edits. A mouse click sets it; saving, opening and creating a
+        ' file clear it.
         glbSaveLevel = 0
         glbGrid = 0
         ' These are the ASCII codes for CR, LF, space, comma and "$". b, y, t and e spell "byte",
@@ -464,6 +465,7 @@ Public Class frmMain
             PictureBox1.Enabled = True
             PictureBox1.Visible = True
             PictureBox1.Refresh()
+            glbSaveLevel = 0
 
             ToolStripStatusLabel1.Text = "File " & Path.GetFileName(glbFile) & " is load!"
 
@@ -493,6 +495,7 @@ Public Class frmMain
             PictureBox1.Enabled = True
             PictureBox1.Visible = True
             PictureBox1.Refresh()
+            glbSaveLevel = 0
 
             ToolStripStatusLabel1.Text = "File " & glbFile & " is created!"
 
