@@ -29,7 +29,7 @@ Module Module1
     ''' or more becomes &amp;H80 plus its length, then the byte.
     ''' </summary>
     Public Function compress() As Integer
-        Dim z As Integer, cur, temp As Byte
+        Dim cur, temp As Byte
         Dim nr As Integer
         Dim idxSource, idxTemp As Integer
 
@@ -91,8 +91,7 @@ Module Module1
             idxTemp = idxTemp + 1
         End If
 
-        z = idxTemp
-        compress = z
+        compress = idxTemp
 
     End Function
 
