@@ -11,15 +11,15 @@ Public Class frmMain
         ' Make 144 PictureBoxes and put them on the screen
         Countera = 0
 
-        For yLoop = 0 To 8
-            For xLoop = 0 To 15
+        For xLoop = 0 To 8
+            For yLoop = 0 To 15
                 NewImage = New PictureBox
                 NewImage.Tag = Countera
                 NewImage.Size = New Size(32, 16)
                 ' The outer loop moves right by 40 pixels and the inner loop moves down by 20.
                 ' Each column therefore holds Tags 0..15, 16..31 and so on, one brick type per
                 ' column, in ImageList order.
-                NewImage.Location = New Point((426 + (yLoop * 40)) - 0, (48 + (xLoop * 20)) - 0)
+                NewImage.Location = New Point(426 + (xLoop * 40), 48 + (yLoop * 20))
                 NewImage.BorderStyle = BorderStyle.None
                 NewImage.Visible = False
                 Bricks.Add(NewImage)
@@ -27,8 +27,8 @@ Public Class frmMain
                 ' Bricks(Countera) is the box just added only while Bricks starts empty.
                 AddHandler Bricks(Countera).Click, AddressOf Bricks_Click
                 Countera = Countera + 1
-            Next xLoop
-        Next yLoop
+            Next yLoop
+        Next xLoop
 
         ' Copy ImageList1 to the screen
 
