@@ -158,7 +158,7 @@ Public Class frmMain
         Dim Counter, xLoop, yLoop As Integer
         Dim NewImage As Image
         Dim Point As Point
-        Dim Dbyte, Ibyte As Byte
+        Dim Ibyte As Byte
 
         Graphik = e.Graphics
         Graphik.SmoothingMode = Drawing2D.SmoothingMode.HighQuality
@@ -170,9 +170,7 @@ Public Class frmMain
         For yLoop = 0 To 17
             For xLoop = 0 To 12
                 Point = New Point((xLoop * &H20), (yLoop * &H10))
-                Dbyte = FileData(Counter)
-
-                Ibyte = Dbyte
+                Ibyte = FileData(Counter)
                 ' This uses the same mapping as the preview: value - 48 is the image index, and
                 ' values under 48 draw image 0.
                 If Ibyte > 47 Then
@@ -209,7 +207,6 @@ Public Class frmMain
     ' Event-Handlers
 
     Private Sub Bricks_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        Dim Dbyte As Byte
         Dim Number As Integer
 
         Number = CType(sender, PictureBox).Tag
@@ -218,20 +215,16 @@ Public Class frmMain
 
         ' Tags 0..143 become brick values 48..191. Example: Tag 20 gives &H44 = 68.
         glbNr = Number + &H30
-        Dbyte = glbNr
-        ToolStripStatusLabel3.Text = "Brick: " & Dbyte.ToString & "d / " & Dbyte.ToString("X2") & "h"
+        ToolStripStatusLabel3.Text = "Brick: " & glbNr.ToString & "d / " & glbNr.ToString("X2") & "h"
 
     End Sub
 
     Private Sub PictureBox2_Click(sender As System.Object, e As System.EventArgs) Handles PictureBox2.Click
-        Dim Dbyte As Byte
-
         RectangleShape1.Location = New Point((PictureBox2.Location.X - 2), (PictureBox2.Location.Y - 2))
 
         ' &H2E is below 48, so painting and preview treat it as image 0, "Clear".
         glbNr = &H2E
-        Dbyte = glbNr
-        ToolStripStatusLabel3.Text = "Brick: " & Dbyte.ToString & "d / " & Dbyte.ToString("X2") & "h"
+        ToolStripStatusLabel3.Text = "Brick: " & glbNr.ToString & "d / " & glbNr.ToString("X2") & "h"
 
     End Sub
 
