@@ -379,7 +379,7 @@ Public Class frmMain
 
                         ' Each stored value is a "$" (code 36) followed by two hex characters. Any
                         ' other byte, such as the name, "byte", commas, spaces or CR/LF, is skipped.
-                        If Ibyte = 36 Then
+                        If Ibyte = glbDollar Then
                             Dbyte = reader.ReadByte
                             Nbyte = reader.ReadByte
                             Ibyte = getByte(Dbyte, Nbyte)
@@ -390,7 +390,7 @@ Public Class frmMain
                             If Ibyte = 0 Then
                                 Do
                                     Ibyte = reader.ReadByte
-                                    If Ibyte = 36 Then
+                                    If Ibyte = glbDollar Then
                                         Dbyte = reader.ReadByte
                                         Nbyte = reader.ReadByte
                                         Ibyte = getByte(Dbyte, Nbyte)
@@ -412,7 +412,7 @@ Public Class frmMain
                                 MaxVal = Ibyte - 128
                                 Do
                                     Ibyte = reader.ReadByte
-                                    If Ibyte = 36 Then
+                                    If Ibyte = glbDollar Then
                                         Dbyte = reader.ReadByte
                                         Nbyte = reader.ReadByte
                                         Ibyte = getByte(Dbyte, Nbyte)
