@@ -37,10 +37,10 @@ Public Class frmNew
         t = f.Substring(0, nr - 4)
 
         ' Writes the file checked above; a name with no folder goes to the current directory.
-        Using bee As BinaryWriter = New BinaryWriter(File.Open(glbNewFile, FileMode.Create))
+        Using writer As BinaryWriter = New BinaryWriter(File.Open(glbNewFile, FileMode.Create))
             ' Title line: the name, three spaces, glbB, glbY, glbT, glbE, a space, glbClear, then
             ' CR LF. The glb values are Bytes, so each is written as one byte.
-            With bee
+            With writer
                 nr = Len(t)
                 For i = 0 To nr - 1
                     z = t.Chars(i)
