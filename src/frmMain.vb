@@ -263,7 +263,7 @@ Public Class frmMain
 
     Private Sub Sfile()
         Dim MyData As Char
-        Dim count, [Cbyte] As Integer
+        Dim count, CompSize As Integer
         Dim Dbyte, Ibyte As Byte
         Dim Sign As String
         Dim Name As String
@@ -274,7 +274,7 @@ Public Class frmMain
         ' This drops the last four characters, the extension. The name must be at least four
         ' characters long.
         NewName = Name.Substring(0, Dbyte - 4)
-        [Cbyte] = compress()
+        CompSize = compress()
 
         Using writer As BinaryWriter = New BinaryWriter(File.Open(glbFile, FileMode.Create))
 
@@ -299,7 +299,7 @@ Public Class frmMain
             ' Dbyte counts values on the current line, starting at 1. It reaches 25 after the 24th
             ' value, so each line holds 24 values. Example: 30 values give lines of 24 and 6.
             Dbyte = 1
-            For count = 0 To [Cbyte] - 1
+            For count = 0 To CompSize - 1
                 Ibyte = CompData(count)
                 Sign = Ibyte.ToString("X2")
 
@@ -311,7 +311,7 @@ Public Class frmMain
                 Dbyte = Dbyte + 1
                 ' A continuation line starts with eight spaces and "byte ". No comma follows the
                 ' last value on a line, and no new line follows the last value of all.
-                If Dbyte = 25 And count <> [Cbyte] - 1 Then
+                If Dbyte = 25 And count <> CompSize - 1 Then
                     writer.Write(glbCR)
                     writer.Write(glbLF)
                     writer.Write(glbSpace)
@@ -330,7 +330,7 @@ Public Class frmMain
                     Dbyte = 1
                 Else
                     ' No comma is written after the final value.
-                    If count <> [Cbyte] - 1 Then
+                    If count <> CompSize - 1 Then
                         writer.Write(glbComma)
                         writer.Write(glbSpace)
                     End If
